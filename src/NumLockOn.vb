@@ -21,7 +21,7 @@ Public Class NumLockOn
     Public Build As String = " (Build: " & My.Application.Info.Version.Build.ToString & ")"
 
     ' FileUpdate Variablen
-    Dim UpdateWebURL As String = "https://update.renvenor.de/numlockon/"
+    Dim UpdateWebURL As String = If(Environment.GetEnvironmentVariable("NUMLOCKON_UPDATE_URL"), "https://update.renvenor.de/numlockon/")
     Dim UpdateFileSizeEXE As Integer = 160000
 
 
@@ -40,9 +40,7 @@ Public Class NumLockOn
             Sub_Standard_Settings()
         End If
 
-        If File.Exists(Verzeichnis & "\Update.done") Then
-            Func_PRGUpdate(Nothing, True, True, 0)
-        End If
+        Func_PRGUpdate(Nothing, True, True, 0)
     End Sub
 
     Private Sub NumLockOn_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
