@@ -587,8 +587,9 @@ Public Class NumLockOn
 
     Private Sub XML_Reader_settings()
 
+        Dim xmlr As XmlReader = Nothing
         Try
-            Dim xmlr As XmlReader = New XmlTextReader(Verzeichnis & "\" & Dateiname) With {
+            xmlr = New XmlTextReader(Verzeichnis & "\" & Dateiname) With {
                 .XmlResolver = Nothing
             }
             While (xmlr.Read())
@@ -646,6 +647,7 @@ Public Class NumLockOn
             xmlr = Nothing
 
         Catch
+            xmlr?.Close()
             Sub_Standard_Settings()
         End Try
 

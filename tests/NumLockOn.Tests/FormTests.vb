@@ -82,7 +82,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub LadenReportsAMissingFileWithItsPathAndGivesTheDefaultsForAnUnreadableOne()
+    Public Sub LadenReportsAMissingFileWithItsPathAndGivesTheDefaultsForAnUnreadableOneThatSpeichernWrites()
         Using answers As New MsgBoxAnswer(), form = StartForm()
             form.BTN_laden.PerformClick()
             Assert.Equal({"NumLockOn Settings Datei nicht gefunden!"}, answers.Captions)
@@ -95,6 +95,13 @@ Public Class FormTests
             Assert.True(form.CBTN_NumLockOn.Checked)
             Assert.Equal("5", form.TB_Numlock.Text)
             Assert.Single(answers.Texts)
+
+            form.BTN_speichern.PerformClick()
+            Assert.Equal("Einstellungen wurden gespeichert", answers.Texts(1))
+            Dim saved = XDocument.Load(Path.Combine(Folder, "NLOSettings.xml")).Root
+            Assert.Equal("True False False True False True 5 5 5",
+                         String.Join(" ", From name In {"CBTN_NumLockOn", "CBTN_NumLockOff", "CBTN_CapsLockOn", "CBTN_CapsLockOff", "CBTN_ScrollLockOn",
+                                                        "CBTN_ScrollLockOff", "TB_NumLock", "TB_CapsLock", "TB_ScrollLock"} Select saved.Attribute(name).Value))
         End Using
     End Sub
 
