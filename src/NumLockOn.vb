@@ -647,7 +647,7 @@ Public Class NumLockOn
             xmlr = Nothing
 
         Catch
-            xmlr?.Close()
+            If xmlr IsNot Nothing Then xmlr.Close()
             Sub_Standard_Settings()
         End Try
 

@@ -98,10 +98,8 @@ Public Class FormTests
 
             form.BTN_speichern.PerformClick()
             Assert.Equal("Einstellungen wurden gespeichert", answers.Texts(1))
-            Dim saved = XDocument.Load(Path.Combine(Folder, "NLOSettings.xml")).Root
             Assert.Equal("True False False True False True 5 5 5",
-                         String.Join(" ", From name In {"CBTN_NumLockOn", "CBTN_NumLockOff", "CBTN_CapsLockOn", "CBTN_CapsLockOff", "CBTN_ScrollLockOn",
-                                                        "CBTN_ScrollLockOff", "TB_NumLock", "TB_CapsLock", "TB_ScrollLock"} Select saved.Attribute(name).Value))
+                         String.Join(" ", XDocument.Load(Path.Combine(Folder, "NLOSettings.xml")).Root.Attributes().Select(Function(a) a.Value)))
         End Using
     End Sub
 
