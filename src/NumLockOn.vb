@@ -230,7 +230,7 @@ Public Class NumLockOn
     Private Sub Sub_CapsLock_auslesen()
 
         If My.Computer.Keyboard.CapsLock <> CB_CapsLock.Checked Then
-            TimerCntCapsLock = TB_CapsLock.Text
+            TimerCntCapsLock = Val(TB_CapsLock.Text)
         End If
 
         If My.Computer.Keyboard.CapsLock = True Then
@@ -256,7 +256,7 @@ Public Class NumLockOn
     Private Sub Sub_NumLock_auslesen()
 
         If My.Computer.Keyboard.NumLock <> CB_NumLock.Checked Then
-            TimerCntNumLock = TB_Numlock.Text
+            TimerCntNumLock = Val(TB_Numlock.Text)
         End If
 
         If My.Computer.Keyboard.NumLock = True Then
@@ -277,7 +277,7 @@ Public Class NumLockOn
     Private Sub Sub_ScrollLock_auslesen()
 
         If My.Computer.Keyboard.ScrollLock <> CB_ScrollLock.Checked Then
-            TimerCntScrollLock = TB_ScrollLock.Text
+            TimerCntScrollLock = Val(TB_ScrollLock.Text)
         End If
 
         If My.Computer.Keyboard.ScrollLock = True Then
@@ -328,14 +328,14 @@ Public Class NumLockOn
             If CBTN_NumLockOn.Checked And CB_NumLock.Checked = False Then
                 If My.Computer.Keyboard.NumLock = False And CB_NumLock.Checked = False Then
                     Sub_NumLock_umschalten()
-                    TimerCntNumLock = TB_Numlock.Text
+                    TimerCntNumLock = Val(TB_Numlock.Text)
                 End If
 
             ElseIf CBTN_NumLockOff.Checked And CB_NumLock.Checked = True Then
 
                 If My.Computer.Keyboard.NumLock = True And CB_NumLock.Checked = True Then
                     Sub_NumLock_umschalten()
-                    TimerCntNumLock = TB_Numlock.Text
+                    TimerCntNumLock = Val(TB_Numlock.Text)
                 End If
 
             End If
@@ -349,14 +349,14 @@ Public Class NumLockOn
             If CBTN_CapsLockOn.Checked And CB_CapsLock.Checked = False Then
                 If My.Computer.Keyboard.CapsLock = False And CB_CapsLock.Checked = False Then
                     Sub_CapsLock_umschalten()
-                    TimerCntCapsLock = TB_CapsLock.Text
+                    TimerCntCapsLock = Val(TB_CapsLock.Text)
                 End If
 
             ElseIf CBTN_CapsLockOff.Checked And CB_CapsLock.Checked = True Then
 
                 If My.Computer.Keyboard.CapsLock = True And CB_CapsLock.Checked = True Then
                     Sub_CapsLock_umschalten()
-                    TimerCntCapsLock = TB_CapsLock.Text
+                    TimerCntCapsLock = Val(TB_CapsLock.Text)
                 End If
 
             End If
@@ -370,14 +370,14 @@ Public Class NumLockOn
             If CBTN_ScrollLockOn.Checked And CB_ScrollLock.Checked = False Then
                 If My.Computer.Keyboard.ScrollLock = False And CB_ScrollLock.Checked = False Then
                     Sub_ScrollLock_umschalten()
-                    TimerCntScrollLock = TB_ScrollLock.Text
+                    TimerCntScrollLock = Val(TB_ScrollLock.Text)
                 End If
 
             ElseIf CBTN_ScrollLockOff.Checked And CB_ScrollLock.Checked = True Then
 
                 If My.Computer.Keyboard.ScrollLock = True And CB_ScrollLock.Checked = True Then
                     Sub_ScrollLock_umschalten()
-                    TimerCntScrollLock = TB_ScrollLock.Text
+                    TimerCntScrollLock = Val(TB_ScrollLock.Text)
                 End If
 
             End If
@@ -496,7 +496,7 @@ Public Class NumLockOn
                     Dim Versions_Arry As String() = My.Computer.FileSystem.ReadAllText(Verzeichnis & "version.txt").Split(".")
                     Select Case Versions_Arry.Length
                         Case Is > 4
-                            If Val(Versions_Arry(1)) > Val(Akktuelle_Version(1)) Or Val(Versions_Arry(2)) > Val(Akktuelle_Version(2)) Or Val(Versions_Arry(3)) > Val(Akktuelle_Version(3)) Then
+                            If Val(Versions_Arry(1)) > Val(Akktuelle_Version(1)) Or Val(Versions_Arry(1)) = Val(Akktuelle_Version(1)) And (Val(Versions_Arry(2)) > Val(Akktuelle_Version(2)) Or Val(Versions_Arry(2)) = Val(Akktuelle_Version(2)) And Val(Versions_Arry(3)) > Val(Akktuelle_Version(3))) Then
                                 Update_Verfügbar = True
                                 UpdateMsgBoxStr = "Es steht eine neue Version zum Download bereit!" & vbNewLine & " " & vbNewLine & "Aktuelle Version: V." & Versions_Arry(1) & "." & Versions_Arry(2) &
                                     " Build: " & Versions_Arry(3) & vbNewLine & "Ihre Version: V." & Akktuelle_Version(1) & "." & Akktuelle_Version(2) &
@@ -505,7 +505,7 @@ Public Class NumLockOn
                             End If
 
                         Case Is > 3
-                            If Val(Versions_Arry(1)) > Val(Akktuelle_Version(1)) Or Val(Versions_Arry(2)) > Val(Akktuelle_Version(2)) Or Val(Versions_Arry(3)) > Val(Akktuelle_Version(3)) Then
+                            If Val(Versions_Arry(1)) > Val(Akktuelle_Version(1)) Or Val(Versions_Arry(1)) = Val(Akktuelle_Version(1)) And (Val(Versions_Arry(2)) > Val(Akktuelle_Version(2)) Or Val(Versions_Arry(2)) = Val(Akktuelle_Version(2)) And Val(Versions_Arry(3)) > Val(Akktuelle_Version(3))) Then
                                 Update_Verfügbar = True
                                 UpdateMsgBoxStr = "Es steht eine neue Version zum Download bereit!" & vbNewLine & " " & vbNewLine & "Aktuelle Version: V." & Versions_Arry(1) & "." & Versions_Arry(2) &
                                     " Build: " & Versions_Arry(3) & vbNewLine & "Ihre Version: V." & Akktuelle_Version(1) & "." & Akktuelle_Version(2) &
@@ -513,7 +513,7 @@ Public Class NumLockOn
 
                             End If
                         Case Else
-                            If Val(Versions_Arry(1)) > Val(Akktuelle_Version(1)) Or Val(Versions_Arry(2)) > Val(Akktuelle_Version(2)) Then
+                            If Val(Versions_Arry(1)) > Val(Akktuelle_Version(1)) Or Val(Versions_Arry(1)) = Val(Akktuelle_Version(1)) And Val(Versions_Arry(2)) > Val(Akktuelle_Version(2)) Then
                                 Update_Verfügbar = True
                                 UpdateMsgBoxStr = "Es steht eine neue Version zum Download bereit!" & vbNewLine & " " & vbNewLine & "Aktuelle Version: V." & Versions_Arry(1) & "." & Versions_Arry(2) & vbNewLine & "Ihre Version: V." & Akktuelle_Version(1) & "." & Akktuelle_Version(2) & vbNewLine & " " & vbNewLine & "Möchten Sie jetzt ein Update durchführen?"
 
