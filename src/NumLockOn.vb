@@ -594,9 +594,7 @@ Public Class NumLockOn
             }
             While (xmlr.Read())
 
-                Dim typ As XmlNodeType = xmlr.NodeType
-
-                If (typ = XmlNodeType.Element) Then
+                If (xmlr.NodeType = XmlNodeType.Element) Then
                     If (xmlr.AttributeCount > 0) Then
 
                         While xmlr.MoveToNextAttribute()
@@ -621,13 +619,13 @@ Public Class NumLockOn
                                         CBTN_ScrollLockOff.Checked = CBool(xmlr.Value)
 
                                     Case Is = "TB_NumLock"
-                                        TB_Numlock.Text = CStr(xmlr.Value)
+                                        TB_Numlock.Text = xmlr.Value
 
                                     Case Is = "TB_CapsLock"
-                                        TB_CapsLock.Text = CStr(xmlr.Value)
+                                        TB_CapsLock.Text = xmlr.Value
 
                                     Case Is = "TB_ScrollLock"
-                                        TB_ScrollLock.Text = CStr(xmlr.Value)
+                                        TB_ScrollLock.Text = xmlr.Value
 
                                 End Select
 
@@ -670,9 +668,9 @@ Public Class NumLockOn
             Writer.WriteAttributeString("CBTN_CapsLockOff", CStr(CBTN_CapsLockOff.Checked))
             Writer.WriteAttributeString("CBTN_ScrollLockOn", CStr(CBTN_ScrollLockOn.Checked))
             Writer.WriteAttributeString("CBTN_ScrollLockOff", CStr(CBTN_ScrollLockOff.Checked))
-            Writer.WriteAttributeString("TB_NumLock", CStr(TB_Numlock.Text))
-            Writer.WriteAttributeString("TB_CapsLock", CStr(TB_CapsLock.Text))
-            Writer.WriteAttributeString("TB_ScrollLock", CStr(TB_ScrollLock.Text))
+            Writer.WriteAttributeString("TB_NumLock", TB_Numlock.Text)
+            Writer.WriteAttributeString("TB_CapsLock", TB_CapsLock.Text)
+            Writer.WriteAttributeString("TB_ScrollLock", TB_ScrollLock.Text)
 
             Writer.WriteEndElement()
             Writer.Close()
