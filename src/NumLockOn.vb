@@ -28,7 +28,7 @@ Public Class NumLockOn
 
 
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub NumLockOn_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LBL_Info.Text = Version & Build & " - " & My.Application.Info.Copyright & " 2020 - " & DateTime.Now.Year.ToString
         Me.Text = My.Application.Info.ProductName & " " & Version & Build
         LBL_Info.Text = "NumLockOn by Renvenor -- www.renvenor.de (c) 2020 - " & DateTime.Now.Year.ToString
