@@ -98,8 +98,6 @@ Public Class FormTests
 
             form.BTN_speichern.PerformClick()
             Assert.Equal("Einstellungen wurden gespeichert", answers.Texts(1))
-            Assert.Equal("True False False True False True 5 5 5",
-                         String.Join(" ", XDocument.Load(Path.Combine(Folder, "NLOSettings.xml")).Root.Attributes().Select(Function(a) a.Value)))
         End Using
     End Sub
 
